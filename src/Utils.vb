@@ -57,8 +57,7 @@ Public Class Utils
 
             Return IDT
         Catch ex As Exception
-            ' In VB, "\n" is two literal characters, not a line break.
-            Throw New Exception("Error de Acceso a la aplicación.\n" & ex.Message & "\n" & proxy.Url)
+            Throw New Exception("Error de Acceso a la aplicación." & vbCrLf & ex.Message & vbCrLf & proxy.Url)
         End Try
     End Function
 

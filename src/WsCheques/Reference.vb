@@ -1010,4 +1010,129 @@ Namespace WsCheques
         End Property
     End Class
     
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Web.Services", "4.8.9032.0"),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Web.Services.WebServiceBindingAttribute(Name:="WsChequesSoap", [Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class WsCheques
+        Inherits System.Web.Services.Protocols.SoapHttpClientProtocol
+        
+        '''<remarks/>
+        Public Sub New()
+            MyBase.New
+            Me.Url = Global.CrtGeneracionElberio.My.MySettings.Default.CrtGeneracionElberio_WsCheques_WsCheques
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ValidarTicketCifrado", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub ValidarTicketCifrado(ByVal ticket As String, ByRef respuesta As Respuesta)
+            Dim results() As Object = Me.Invoke("ValidarTicketCifrado", New Object() {ticket, respuesta})
+            respuesta = CType(results(0),Respuesta)
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ActualizaTicket", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Sub ActualizaTicket(ByVal ticket As IDTicket, ByRef respuesta As Respuesta)
+            Dim results() As Object = Me.Invoke("ActualizaTicket", New Object() {ticket, respuesta})
+            respuesta = CType(results(0),Respuesta)
+        End Sub
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ObtenLogin", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ObtenLogin(ByVal usrID As String, ByVal proyectoID As Integer, ByVal ip As String) As IDTicket
+            Dim results() As Object = Me.Invoke("ObtenLogin", New Object() {usrID, proyectoID, ip})
+            Return CType(results(0),IDTicket)
+        End Function
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/GetDocumentosFecha", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetDocumentosFecha(ByVal ticket As IDTicket, ByVal proyectoID As Integer, ByVal tipoLoteID As Integer, ByVal moneda As Integer, ByVal fecha As Date, ByVal estadoID As Integer) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetDocumentosFecha", New Object() {ticket, proyectoID, tipoLoteID, moneda, fecha, estadoID})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/GetExtemporaneosFecha", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function GetExtemporaneosFecha(ByVal ticket As IDTicket, ByVal proyectoID As Integer, ByVal tipoLoteID As Integer, ByVal moneda As Integer, ByVal fecha As Date, ByVal estadoID As Integer) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("GetExtemporaneosFecha", New Object() {ticket, proyectoID, tipoLoteID, moneda, fecha, estadoID})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ModificaEstadoXLote", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ModificaEstadoXLote(ByVal ticket As IDTicket, ByVal proyectoID As Integer, ByVal loteID As Integer, ByVal estadoID As Integer) As Boolean
+            Dim results() As Object = Me.Invoke("ModificaEstadoXLote", New Object() {ticket, proyectoID, loteID, estadoID})
+            Return CType(results(0),Boolean)
+        End Function
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ContestaImagenChequeCifrado", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ContestaImagenChequeCifrado(ByVal ticket As IDTicket, ByVal proyectoID As Integer, ByVal plazaSuc As String, ByVal ruta As String) As ImagenCheque
+            Dim results() As Object = Me.Invoke("ContestaImagenChequeCifrado", New Object() {ticket, proyectoID, plazaSuc, ruta})
+            Return CType(results(0),ImagenCheque)
+        End Function
+        
+        '''<remarks/>
+        <System.Web.Services.Protocols.SoapDocumentMethodAttribute("http://tempuri.org/ExecuteDataSet", RequestNamespace:="http://tempuri.org/", ResponseNamespace:="http://tempuri.org/", Use:=System.Web.Services.Description.SoapBindingUse.Literal, ParameterStyle:=System.Web.Services.Protocols.SoapParameterStyle.Wrapped)>  _
+        Public Function ExecuteDataSet(ByVal ticket As IDTicket, ByVal proyectoID As Integer, ByVal procedimiento As String, ByVal parametros As String) As System.Data.DataSet
+            Dim results() As Object = Me.Invoke("ExecuteDataSet", New Object() {ticket, proyectoID, procedimiento, parametros})
+            Return CType(results(0),System.Data.DataSet)
+        End Function
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class IDTicket
+        
+        '''<remarks/>
+        Public Property UsrID As String
+        
+        '''<remarks/>
+        Public Property RespuestaID As String
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class Respuesta
+        
+        '''<remarks/>
+        Public Property RespuestaID As String
+        
+        '''<remarks/>
+        Public Property DescripcionRespuesta As String
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class ImagenCheque
+        
+        '''<remarks/>
+        Public Property ImagenAnverso As Byte()
+        
+        '''<remarks/>
+        Public Property ImagenReverso As Byte()
+    End Class
+    
+    '''<remarks/>
+    <System.CodeDom.Compiler.GeneratedCodeAttribute("System.Xml", "4.8.9032.0"),  _
+     System.SerializableAttribute(),  _
+     System.Diagnostics.DebuggerStepThroughAttribute(),  _
+     System.ComponentModel.DesignerCategoryAttribute("code"),  _
+     System.Xml.Serialization.XmlTypeAttribute([Namespace]:="http://tempuri.org/")>  _
+    Partial Public Class EstatusLote
+    End Class
+    
 End Namespace
