@@ -2,9 +2,40 @@ Imports System.IO
 Imports System.Net
 Imports System.Net.Sockets
 Imports System.Threading
+Imports System.Windows.Forms
 Imports Xunit
 
 Public Class UtilsTests
+
+    <Fact>
+    Public Sub ObtainTicketDevuelveElTicketDeLaSesion()
+        Dim ticket As WsCheques.IDTicket = New Utils().ObtainTicket(New WsCheques.WsCheques(), TicketCajero, 1)
+        Assert.Equal("T-CAJERO01", ticket.UsrID)
+        Assert.Equal("", ticket.RespuestaID)
+    End Sub
+
+    ''' <summary>
+    ''' Un ticket que el servicio no conoce, y uno conocido pero cifrado con otra clave: el mensaje
+    ''' sale en un MessageBox modal, que la prueba cierra, y luego como excepción.
+    ''' </summary>
+    <Theory>
+    <InlineData("DESCONOCIDO" & TicketCajero, "El ticket no es conocido.")>
+    <InlineData("CAJERO0100000000000000000000000000000000000000000000000000000000Yb83pBjKuvh3etK5MOY301Q6oIAcb59Fybdh75RcNcgybfZaxLXP98QDBQslHw6o", "El ticket suministrado no es válido o está corrupto")>
+    Public Sub ObtainTicketRechazaUnTicketInvalido(ticket As String, mensaje As String)
+        Dim cerrados As Integer = 0
+        Using reloj As New Windows.Forms.Timer With {.Interval = 200}
+            AddHandler reloj.Tick, Sub()
+                                       For Each ventana As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                           ventana.Close()
+                                           cerrados += 1
+                                       Next
+                                   End Sub
+            reloj.Start()
+            Dim ex = Assert.ThrowsAny(Of Exception)(Function() New Utils().ObtainTicket(New WsCheques.WsCheques(), ticket, 1))
+            Assert.Equal(mensaje, ex.Message)
+        End Using
+        Assert.Equal(1, cerrados)
+    End Sub
 
     <Fact>
     Public Sub GetIP4AddressDevuelveUnaDireccionIPv4()
