@@ -102,8 +102,8 @@ Public Class GenArchivos
 
     Private Function GetRegistroCII(ByVal cs As String, ByVal transito As String, ByVal noCta As Decimal, ByVal noCheque As Decimal, ByVal importe As Decimal, ByVal numero As Integer, ByVal fsimageA As String, ByVal fsimageR As String, ByVal strPath As String, ByVal fechaProceso As String) As String
         Try
-            ' Adds to the running file total in cents, which GetSumario writes. It is cleared only
-            ' when a further file is started.
+            ' Adds to the running file total in cents, which GetSumario writes. It is cleared when
+            ' a run or a further file is started.
             _importeCII += (importe * 100)
 
             ' Record sequence is numero + 1 because the header is record 1. Since j starts at 1,
@@ -166,6 +166,7 @@ Public Class GenArchivos
         ' Currency code is 1 for moneda 1 and 9 for every other value.
         Me.Moneda = CInt(IIf(moneda = 1, 1, 9))
         NoDocMoneda = False
+        _importeCII = Nothing
         Fecha_C = Fecha
 
         '---> GET LOTES (Recuperando los Lotes)
@@ -185,8 +186,8 @@ Public Class GenArchivos
             frmMods.Show()
             frmMods.lblEncontrados.Text = DatosLote.Tables(0).Rows.Count.ToString
 
-            ' Every row is set to batch state 9 before any file is written. If any call fails,
-            ' each row's batch is put back to its own EstadoID.
+            ' Every row is set to batch state 9 before any file is written. If any call fails or
+            ' throws, each row's batch is put back to its own EstadoID.
             If LockLotes(DatosLote) Then
                 Do
                     Dim f_contable As Date = Fecha
@@ -305,21 +306,29 @@ Public Class GenArchivos
 
     Private Function LockLotes(ByVal datos As DataSet) As Boolean
         Dim i As Integer = 0
-        For Each fila As DataRow In datos.Tables(0).Rows
-            If Not proxy.ModificaEstadoXLote(ticket, proyecto, CInt(fila("Loteid")), 9) Then
-                i += 1
-            End If
-        Next
+        Try
+            For Each fila As DataRow In datos.Tables(0).Rows
+                If Not proxy.ModificaEstadoXLote(ticket, proyecto, CInt(fila("Loteid")), 9) Then
+                    i += 1
+                End If
+            Next
+        Catch ex As Exception
+            i += 1
+        End Try
         Return i = 0
     End Function
 
     Private Function UnLockLotes(ByVal datos As DataSet) As Boolean
         Dim i As Integer = 0
-        For Each fila As DataRow In datos.Tables(0).Rows
-            If Not proxy.ModificaEstadoXLote(ticket, proyecto, CInt(fila("Loteid")), CInt(fila("EstadoID"))) Then
-                i += 1
-            End If
-        Next
+        Try
+            For Each fila As DataRow In datos.Tables(0).Rows
+                If Not proxy.ModificaEstadoXLote(ticket, proyecto, CInt(fila("Loteid")), CInt(fila("EstadoID"))) Then
+                    i += 1
+                End If
+            Next
+        Catch ex As Exception
+            i += 1
+        End Try
         Return i = 0
     End Function
 

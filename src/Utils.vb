@@ -93,9 +93,7 @@ Public Class Utils
         Try
 
             Dim TKResp As New WsCheques.Respuesta()
-            Using proxy
-                proxy.ValidarTicketCifrado(_usrId, TKResp)
-            End Using
+            proxy.ValidarTicketCifrado(_usrId, TKResp)
             ' "0" means the service accepted the encrypted ticket. Any other code turns its
             ' description into the error.
             If TKResp.RespuestaID = "0" Then
@@ -130,9 +128,7 @@ Public Class Utils
                 Dim ticket As WsCheques.IDTicket = JsonConvert.DeserializeObject(Of WsCheques.IDTicket)(System.Text.ASCIIEncoding.ASCII.GetString(ticketAESCodes))
 
                 'Actualizamos ticket temporal
-                Using proxy
-                    proxy.ActualizaTicket(ticket, TKResp)
-                End Using
+                proxy.ActualizaTicket(ticket, TKResp)
 
                 ' Overwrites the caller's id with the temporary ticket's UsrID.
                 _usrId = ticket.UsrID

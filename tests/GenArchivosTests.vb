@@ -34,9 +34,14 @@ Public Class GenArchivosTests
         Assert.Equal("[dbo].[ID_ChequesMenoresUPD] 1,1,'20261201'", File.ReadAllLines(Path.Combine(Raiz, "stubs", "WsCheques", "ejecutados.log")).Last())
     End Sub
 
+    ''' <summary>
+    ''' La misma instancia genera antes otro día: el total de su último archivo no pasa al siguiente.
+    ''' </summary>
     <Fact>
     Public Sub GenerateCIIExtemporaneosUsaLaFechaDelEquipoYNumeraDesde900()
-        Call New GenArchivos(Ticket, Proxy, 1, "040").GenerateCII(1, 2, #12/2/2026#, Imagenes, Salida, 10, 5, "Dólares", 2, #12/15/2026#)
+        Dim generador As New GenArchivos(Ticket, Proxy, 1, "040")
+        generador.GenerateCII(1, 1, #12/7/2026#, Imagenes, Salida, 10, 1, "Pesos", 1, #12/7/2026#)
+        generador.GenerateCII(1, 2, #12/2/2026#, Imagenes, Salida, 10, 5, "Dólares", 2, #12/15/2026#)
 
         ComprobarArchivo("EAI040A9.AI15900", "01000000101040040E9000090020261215",
                          "0900000030000000010000000000032010",
@@ -58,12 +63,35 @@ Public Class GenArchivosTests
         Assert.StartsWith("No se pueden recuperar los documentos del día ", ex.Message)
     End Sub
 
+    ''' <summary>
+    ''' Primero falla la llamada que bloquea el segundo lote, y luego falta una imagen: las dos veces
+    ''' los lotes vuelven a su estado y la ventana de avance se cierra.
+    ''' </summary>
     <Fact>
     Public Sub GenerateCIIConUnaImagenFaltanteDevuelveLosLotesASuEstado()
+        Dim bloqueo = Assert.Throws(Of Exception)(Function() New GenArchivos(Ticket, New ProxyQueFalla With {.Llamadas = 3}, 1, "040").GenerateCII(1, 1, #12/4/2026#, Imagenes, Salida, 10, 1, "Pesos", 1, #12/4/2026#))
+        Assert.StartsWith("Hubo un error al tratar de leer los lotes", bloqueo.Message)
+        Assert.Empty(Windows.Forms.Application.OpenForms.OfType(Of frmGenerando)())
+        Assert.Equal(2, Proxy.GetDocumentosFecha(Ticket, 1, 1, 1, #12/4/2026#, 2).Tables(0).Rows.Count)
+
         Dim ex = Assert.Throws(Of Exception)(Function() New GenArchivos(Ticket, Proxy, 1, "040").GenerateCII(1, 1, #12/4/2026#, Imagenes, Salida, 10, 1, "Pesos", 1, #12/4/2026#))
         Assert.StartsWith("Error al intentar manipular el archivo EAI040A1.AI04001", ex.Message)
         Assert.Equal(2, Proxy.GetDocumentosFecha(Ticket, 1, 1, 1, #12/4/2026#, 2).Tables(0).Rows.Count)
     End Sub
+
+    ''' <summary>
+    ''' El proxy con una red que falla en su llamada número Llamadas.
+    ''' </summary>
+    Private Class ProxyQueFalla
+        Inherits WsCheques.WsCheques
+        Public Llamadas As Integer
+
+        Protected Overrides Function GetWebRequest(uri As Uri) As Net.WebRequest
+            Llamadas -= 1
+            If Llamadas = 0 Then Throw New Net.WebException("Sin conexión")
+            Return MyBase.GetWebRequest(uri)
+        End Function
+    End Class
 
     ''' <summary>
     ''' Comprueba un archivo: el encabezado y el sumario (sin sus 83 espacios), y por cheque su
