@@ -89,7 +89,7 @@ Partial Class frmGenerando
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
         Me.Controls.Add(Me.PictureBox1)
-        Me.Name = "GEenrardo"
+        Me.Name = "frmGenerando"
         Me.Text = "Proceso de Generación"
         CType(Me.PictureBox1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
