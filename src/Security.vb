@@ -58,9 +58,8 @@ Public Class Security
     '---------------------------------------------------------    
     Public Function QuitCif(ByVal file() As Byte) As Byte()
         Try
-            ' Read at call time and passed to the decryptor as the RSA key file
-            ' (TipoDestinatario.RSAArchivo). An unset container fails inside DescifrarByteArray.
-            Dim LogFilePath As String = SecurityContainer
+            ' SecurityContainer is read at call time and passed to the decryptor as the RSA key
+            ' file (TipoDestinatario.RSAArchivo). An unset container fails inside DescifrarByteArray.
             Dim resp As Byte()
             Dim LongFile As Long
 
@@ -69,7 +68,7 @@ Public Class Security
             'indicado en SecurityContainer
             '------------------------------------------------------------------------------
             Dim DesCifradorMsj As New CriptografiaID.DescifradorMensaje()
-            resp = DesCifradorMsj.DescifrarByteArray(file, LongFile, LogFilePath, CriptografiaID.DescifradorMensaje.TipoDestinatario.RSAArchivo)
+            resp = DesCifradorMsj.DescifrarByteArray(file, LongFile, SecurityContainer, CriptografiaID.DescifradorMensaje.TipoDestinatario.RSAArchivo)
             Return resp
 
         Catch ex As Exception
