@@ -52,8 +52,8 @@ Public Class GenArchivos
     Public Property Fecha_C() As Date
         Get
             ' An unset date (Date's default) reads as today at midnight.
-            If CDate(_fecha_c) = CDate(Nothing) Then
-                Return CDate(Date.Now.ToShortDateString)
+            If _fecha_c = Nothing Then
+                Return Date.Today
             Else
                 Return _fecha_c
             End If
@@ -198,7 +198,7 @@ Public Class GenArchivos
                     End If
                     ' Two-digit day plus a three-digit sequence, e.g. day 5 with sequence 1 gives
                     ' ".AI05001".
-                    fileName = String.Format("EAI{0}A{1}.AI{2}{3}", BancoPresentador, Me.Moneda, Format(CInt(f_contable.Day.ToString), "00"), Format(consecRetornos, "000"))
+                    fileName = String.Format("EAI{0}A{1}.AI{2}{3}", BancoPresentador, Me.Moneda, Format(f_contable.Day, "00"), Format(consecRetornos, "000"))
                     Dim CIIHeader As String = "01000000101040" & BancoPresentador & "E" & Format(Me.Moneda, "0") & Format(consecRetornos, "0000000") & f_contable.ToString("yyyyMMdd") & Space(83)
 
                     Try
@@ -352,7 +352,6 @@ Public Class GenArchivos
 
     Private Function GetImage(ByVal filePath As String) As Byte()
         Try
-            Dim infoFichero As New FileInfo(filePath)
             Dim archivoB() As Byte
             Using streamArchivo As New FileStream(filePath, FileMode.Open, FileAccess.Read)
                 Dim lector As New BinaryReader(streamArchivo, Encoding.UTF8)
@@ -369,7 +368,6 @@ Public Class GenArchivos
 
     Private Function GetImageSizeWithOutFrm(ByVal fileName As String) As Byte()
         Try
-            Dim infoFichero As New FileInfo(fileName)
             Dim archivoB() As Byte
 
             Using streamArchivo As New FileStream(fileName, FileMode.Open, FileAccess.Read)
@@ -391,7 +389,6 @@ Public Class GenArchivos
 
     Private Function QuitarFirma(ByVal arrayByte As Byte()) As Byte()
         Dim miFirma As New Security
-        miFirma.QuitCif(arrayByte)
         Return miFirma.QuitCif(arrayByte)
     End Function
 
