@@ -170,7 +170,7 @@ Public Class GenArchivos
         Fecha_C = Fecha
 
         '---> GET LOTES (Recuperando los Lotes)
-        Dim frmMods As frmGenerando
+        Dim frmProgreso As frmGenerando
         Try
             DatosLote = GetFiles(tipoLoteId, moneda, Fecha, tipo)
         Catch ex As Exception
@@ -182,9 +182,9 @@ Public Class GenArchivos
             Throw New Exception("No hay documentos capturados con fecha " & Fecha.ToShortDateString & " para la denominación: " & DescripcionMoneda)
         Else
             strLog.AppendFormat("Documentos encontrados: {0}{1}", DatosLote.Tables(0).Rows.Count.ToString, vbCrLf)
-            frmMods = New frmGenerando()
-            frmMods.Show()
-            frmMods.lblEncontrados.Text = DatosLote.Tables(0).Rows.Count.ToString
+            frmProgreso = New frmGenerando()
+            frmProgreso.Show()
+            frmProgreso.lblEncontrados.Text = DatosLote.Tables(0).Rows.Count.ToString
 
             ' Every row is set to batch state 9 before any file is written. If any call fails or
             ' throws, each row's batch is put back to its own EstadoID.
@@ -224,8 +224,8 @@ Public Class GenArchivos
                                 If i = DatosLote.Tables(0).Rows.Count Then
                                     Exit For
                                 End If
-                                frmMods.lblProcesados.Text = i.ToString
-                                frmMods.Refresh()
+                                frmProgreso.lblProcesados.Text = i.ToString
+                                frmProgreso.Refresh()
 
                                 Dim str_lote As String = DatosLote.Tables(0).Rows(i)("Loteid")
                                 Dim str_plazasuc As String = DatosLote.Tables(0).Rows(i)("PlazaSuc")
@@ -259,10 +259,10 @@ Public Class GenArchivos
                         ' All rows written ends the loop. Otherwise the next file gets the next
                         ' sequence and a fresh amount total.
                         If i = DatosLote.Tables(0).Rows.Count Then
-                            frmMods.lblProcesados.Text = i.ToString
+                            frmProgreso.lblProcesados.Text = i.ToString
                             strLog.AppendLine()
                             strLog.Append("Documentos Procesados " & i.ToString & vbNewLine)
-                            frmMods.Close()
+                            frmProgreso.Close()
                             Exit Do
                         Else
                             consecRetornos += 1
@@ -273,7 +273,7 @@ Public Class GenArchivos
                         ' Batches go back to their original states. Files already written stay on
                         ' disk.
                         UnLockLotes(DatosLote)
-                        frmMods.Close()
+                        frmProgreso.Close()
                         Throw New Exception("Error al intentar manipular el archivo " & fileName & ", Detalles: " & ex.Message & " " & ex.StackTrace)
                     End Try
                 Loop
@@ -286,10 +286,10 @@ Public Class GenArchivos
                 GenerateCII = strLog.ToString
             Else
                 UnLockLotes(DatosLote)
-                frmMods.Close()
+                frmProgreso.Close()
                 Throw New Exception("Hubo un error al tratar de leer los lotes correspondientes a las Fecha " & Fecha.ToShortDateString)
             End If
-            frmMods.Close()
+            frmProgreso.Close()
         End If
 
 
@@ -358,15 +358,15 @@ Public Class GenArchivos
                 archivoB = lector.ReadBytes(CInt(streamArchivo.Length))
             End Using
 
-            Return QuitarFirma(archivoB)
+            Return QuitarCifrado(archivoB)
         Catch ex As Exception
             Throw New Exception(" Error Proc GetImage" & ex.ToString)
         End Try
     End Function
 
-#Region "Sin cifrado"
+#Region "Sin firma"
 
-    Private Function GetImageSizeWithOutFrm(ByVal fileName As String) As Byte()
+    Private Function GetImageWithOutFrm(ByVal fileName As String) As Byte()
         Try
             Dim archivoB() As Byte
 
@@ -387,7 +387,7 @@ Public Class GenArchivos
 
 #End Region
 
-    Private Function QuitarFirma(ByVal arrayByte As Byte()) As Byte()
+    Private Function QuitarCifrado(ByVal arrayByte As Byte()) As Byte()
         Dim miFirma As New Security
         Return miFirma.QuitCif(arrayByte)
     End Function
